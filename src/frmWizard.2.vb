@@ -20,12 +20,130 @@ Partial Public Class frmWizard
     ''' </summary>
     Friend WithEvents m_objNotifyIcon As System.Windows.Forms.NotifyIcon
 
+    ''' <summary>
+    ''' Loads the small cover of the selected result; StopAllThreads aborts it.
+    ''' </summary>
+    Private m_objPreviewThread As Thread
+
+    ' config variables, read and written by LoadSettings and SaveSettings
+    Private m_blnAskBeforeClosing As Boolean
+    Private m_blnShowPreview As Boolean
+    Private m_blnShowWelcomeScreen As Boolean
+    Private m_blnIncludeParentFolder As Boolean
+    Private m_blnMinimizeToTray As Boolean
+    Private m_intRequestTimeout As Integer
+    Private m_strExportSchemeImages As String
+    Private m_strExportSchemeTracks As String
+    Private m_strExportSchemeXML As String
+
+#End Region
+
+
+#Region " Properties "
+
+    Public Property AskBeforeClosing() As Boolean
+        Get
+            Return m_blnAskBeforeClosing
+        End Get
+        Set(ByVal Value As Boolean)
+            m_blnAskBeforeClosing = Value
+        End Set
+    End Property
+
+    Public Property IncludeParentFolder() As Boolean
+        Get
+            Return m_blnIncludeParentFolder
+        End Get
+        Set(ByVal Value As Boolean)
+            m_blnIncludeParentFolder = Value
+        End Set
+    End Property
+
+    Public Property MinimizeToTray() As Boolean
+        Get
+            Return m_blnMinimizeToTray
+        End Get
+        Set(ByVal Value As Boolean)
+            m_blnMinimizeToTray = Value
+        End Set
+    End Property
+
+    Public Property ShowWelcomeScreen() As Boolean
+        Get
+            Return m_blnShowWelcomeScreen
+        End Get
+        Set(ByVal Value As Boolean)
+            m_blnShowWelcomeScreen = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Shows or hides the small preview beside the results. Hidden, its width goes to the results
+    ''' list, and the toggle moves to the right edge with its arrow turned.
+    ''' </summary>
+    Public Property ShowPreview() As Boolean
+        Get
+            Return m_blnShowPreview
+        End Get
+        Set(ByVal Value As Boolean)
+            m_blnShowPreview = Value
+
+            Me.picPreview.Visible = Value
+            Me.lvwPreviewContainer.Visible = Value
+            Me.picTogglePreview.Image = IIf(Value, Me.picToggleRight.Image, Me.picToggleLeft.Image)
+
+            ' the designer leaves 13 pixels between the toggle and the preview's frame
+            Me.picTogglePreview.Left = IIf(Value, Me.lvwPreviewContainer.Left - 13, Me.lvwPreviewContainer.Right - Me.picTogglePreview.Width)
+            Me.lvwResults.Width = Me.picTogglePreview.Left + 1 - Me.lvwResults.Left
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Timeout of every web request, in milliseconds.
+    ''' </summary>
+    Public Property RequestTimeout() As Integer
+        Get
+            Return m_intRequestTimeout
+        End Get
+        Set(ByVal Value As Integer)
+            m_intRequestTimeout = Value
+        End Set
+    End Property
+
+    ' The export schemes name exported files; <A> stands for the artist and <B> for the album.
+    Public Property ExportSchemeImages() As String
+        Get
+            Return m_strExportSchemeImages
+        End Get
+        Set(ByVal Value As String)
+            m_strExportSchemeImages = Value
+        End Set
+    End Property
+
+    Public Property ExportSchemeTracks() As String
+        Get
+            Return m_strExportSchemeTracks
+        End Get
+        Set(ByVal Value As String)
+            m_strExportSchemeTracks = Value
+        End Set
+    End Property
+
+    Public Property ExportSchemeXML() As String
+        Get
+            Return m_strExportSchemeXML
+        End Get
+        Set(ByVal Value As String)
+            m_strExportSchemeXML = Value
+        End Set
+    End Property
+
 #End Region
 
 
 #Region " Form-Events "
 
-    Private Sub frmWizard_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmWizard_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' set default actions for enter and escape
         Me.AcceptButton = Me.btnNext
@@ -40,6 +158,9 @@ Partial Public Class frmWizard
         ' The filter sees messages for the whole application, so it has to be removed again when
         ' the form closes.
         Application.AddMessageFilter(Me.m_objMouseGestureFilter)
+
+        ' create the tray icon, shown while the form is minimized to tray
+        Me.m_objNotifyIcon = New NotifyIcon(Me.components)
 
         ' set current version number
         Me.lblAboutVersion.Text = "Version " + Application.ProductVersion
@@ -60,7 +181,7 @@ Partial Public Class frmWizard
     ''' <summary>
     ''' Setting e.Cancel keeps the form open, so the Closed handler does not run.
     ''' </summary>
-    Private Sub frmWizard_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmWizard_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         ' check settings
         If Me.AskBeforeClosing Then
@@ -75,7 +196,7 @@ Partial Public Class frmWizard
     ''' <summary>
     ''' Threads are stopped first, before the filter and fields they might use are released.
     ''' </summary>
-    Private Sub frmWizard_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmWizard_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
         ' stop all threads
         Me.StopAllThreads()
@@ -109,7 +230,7 @@ Partial Public Class frmWizard
 
     End Sub
 
-    Private Sub frmWizard_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmWizard_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
 
         ' Backspace inside the keyword box must edit text, so it only navigates back when another
         ' control has focus.
@@ -161,7 +282,7 @@ Partial Public Class frmWizard
     ''' <summary>
     ''' Hiding removes the form from the taskbar, and the tray icon's double-click brings it back.
     ''' </summary>
-    Private Sub frmWizard_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmWizard_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         ' check if form should be minimized to tray
         If Me.MinimizeToTray AndAlso Me.WindowState = FormWindowState.Minimized Then
@@ -186,7 +307,7 @@ Partial Public Class frmWizard
 
 #Region " Welcome Tab "
 
-    Private Sub chkDontShowWelcome_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkDontShowWelcome_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDontShowWelcome.CheckedChanged
 
         Me.ShowWelcomeScreen = Not Me.chkDontShowWelcome.Checked
 
@@ -196,7 +317,7 @@ Partial Public Class frmWizard
 
 #Region " Criteria Tab "
 
-    Private Sub picTogglePreview_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub picTogglePreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picTogglePreview.Click
 
         Me.ShowPreview = Not Me.ShowPreview
 
@@ -206,7 +327,7 @@ Partial Public Class frmWizard
 
 #Region " Header-Panel (paint) "
 
-    Private Sub pnlHeader_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pnlHeader_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlHeader.Paint
 
         With e.Graphics
             ' A dark line with a light line just below it draws an etched separator along the
@@ -219,9 +340,22 @@ Partial Public Class frmWizard
 
 #End Region
 
+#Region " Header-Panel (support) "
+
+    Private Sub lblTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTitle1.Click, lblTitle2.Click
+
+        ' display support-form
+        Dim frmSupport As New frmSupport
+        frmSupport.ShowDialog(Me)
+        frmSupport.Dispose()
+
+    End Sub
+
+#End Region
+
 #Region " Button-Panel (paint) "
 
-    Private Sub pnlButtons_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pnlButtons_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlButtons.Paint
 
         With e.Graphics
             ' Same etched separator, drawn along the top edge.
@@ -235,7 +369,7 @@ Partial Public Class frmWizard
 
 #Region " Main-Toolbar "
 
-    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
 
         ' stop all threads
         Me.StopAllThreads()
@@ -244,7 +378,7 @@ Partial Public Class frmWizard
 
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
 
         ' Select Case True runs the first case whose tab is visible. The tabs are expected to be
         ' shown one at a time.
@@ -305,7 +439,7 @@ Partial Public Class frmWizard
 
     End Sub
 
-    Private Sub btnBack_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBack.Click
 
         ' stop all threads
         Me.StopAllThreads()
@@ -337,7 +471,7 @@ Partial Public Class frmWizard
 
     End Sub
 
-    Private Sub btnRestart_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnRestart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRestart.Click
 
         ' stop all threads
         Me.StopAllThreads()
@@ -351,7 +485,7 @@ Partial Public Class frmWizard
 
 #Region " Browse-Button "
 
-    Private Sub btnBrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnBrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
 
         With Me.objFolderBrowser
             .Description = "Please select the folder conatining the keywords."
@@ -366,7 +500,7 @@ Partial Public Class frmWizard
 
 #Region " Image-Save "
 
-    Private Sub btnSaveImage_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveImage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveImage.Click
 
         Dim objBitmap As Bitmap
         ' Column 1 holds the image format. It is lowercased to match the cases below.
@@ -415,7 +549,7 @@ Partial Public Class frmWizard
 
 #Region " XML-Save "
 
-    Private Sub btnSaveXML_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveXML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveXML.Click
 
         Dim objXMLDocument As New XmlDocument
 
@@ -445,7 +579,7 @@ Partial Public Class frmWizard
 
 #Region " Tracks-Save "
 
-    Private Sub btnSaveTracks_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveTracks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveTracks.Click
 
         ' show save-dialog
         With Me.objSaveFileDialog
@@ -487,7 +621,7 @@ Partial Public Class frmWizard
 
 #Region " Options "
 
-    Private Sub btnOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOptions.Click
 
         ' display options-form
         Dim frmOptions As New frmOptions
@@ -517,7 +651,7 @@ Partial Public Class frmWizard
 
 #Region " Combobox Autocompletion "
 
-    Private Sub cmbKeywords_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbKeywords_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbKeywords.KeyPress
 
         ' Control characters such as backspace keep their default behaviour.
         If Char.IsControl(e.KeyChar) Then Return
@@ -561,7 +695,7 @@ Partial Public Class frmWizard
 
 #Region " Combobox Drop "
 
-    Private Sub cmbKeywords_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub cmbKeywords_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles cmbKeywords.DragEnter
 
         ' Only file drops are accepted. Other data leaves the effect at None.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
@@ -570,7 +704,7 @@ Partial Public Class frmWizard
 
     End Sub
 
-    Private Sub cmbKeywords_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub cmbKeywords_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles cmbKeywords.DragDrop
 
         ' Only the first dropped path is used.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then Me.cmbKeywords.Text = Me.GetQueryFromFolderName(e.Data.GetData(DataFormats.FileDrop)(0))
@@ -581,20 +715,20 @@ Partial Public Class frmWizard
 
 #Region " Reviews (buy it) "
 
-    Private Sub objBuyIt_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub objBuyIt_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles objBuyIt.LinkClicked
 
         ' handle link-click
         Me.mnuBuyItOpen_Click(sender, Nothing)
 
     End Sub
 
-    Private Sub mnBuyItCopyShortcut_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnBuyItCopyShortcut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnBuyItCopyShortcut.Click
 
         Clipboard.SetDataObject(Me.objBuyIt.Links(0).LinkData)
 
     End Sub
 
-    Private Sub mnuBuyItOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuBuyItOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBuyItOpen.Click
 
         ' wrap in try/catch
         Try
@@ -612,7 +746,7 @@ Partial Public Class frmWizard
 
 #Region " Results-List "
 
-    Private Sub lvwResults_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvwResults_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwResults.SelectedIndexChanged
 
         If Me.lvwResults.SelectedItems.Count > 0 Then
 
@@ -635,7 +769,7 @@ Partial Public Class frmWizard
 
     End Sub
 
-    Private Sub lvwResults_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvwResults_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwResults.DoubleClick
 
         ' A double-click acts like Next, and only while Next is enabled.
         If Me.btnNext.Enabled Then Me.btnNext_Click(sender, Nothing)
@@ -646,7 +780,7 @@ Partial Public Class frmWizard
 
 #Region " Details-Review (content change) "
 
-    Private Sub lvwReviews_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvwReviews_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwReviews.SelectedIndexChanged
 
         If Me.lvwReviews.SelectedItems.Count > 0 Then
 
@@ -661,13 +795,13 @@ Partial Public Class frmWizard
 
 #Region " Details-Images (content change and drag) "
 
-    Private Sub lvwImages_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvwImages_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwImages.SelectedIndexChanged
 
         Me.btnSaveImage.Enabled = lvwImages.SelectedItems.Count > 0
 
     End Sub
 
-    Private Sub picCoverOverview_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picCoverOverview_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picCoverOverview.MouseDown
 
         Dim objBitmap As Bitmap
 
@@ -706,7 +840,7 @@ Partial Public Class frmWizard
 
     End Sub
 
-    Private Sub picCoverLarge_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picCoverLarge_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picCoverLarge.MouseDown
 
         Dim objBitmap As Bitmap
 
@@ -749,7 +883,7 @@ Partial Public Class frmWizard
 
 #Region " About-Panel "
 
-    Private Sub lblAboutCopyright_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lblAboutCopyright_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblAboutCopyright.LinkClicked
 
         ' wrap in try/catch
         Try
@@ -761,6 +895,185 @@ Partial Public Class frmWizard
         End Try
 
     End Sub
+
+#End Region
+
+#Region " Threads "
+
+    Private Sub StopAllThreads()
+
+        ' the preview thread is the only one
+        If Not Me.m_objPreviewThread Is Nothing AndAlso Me.m_objPreviewThread.IsAlive Then Me.m_objPreviewThread.Abort()
+
+    End Sub
+
+    ''' <summary>
+    ''' Loads the small cover of the selected result and shows it while the preview is on. It runs
+    ''' on its own thread, so the controls are read and set through Invoke.
+    ''' </summary>
+    Private Sub LoadPreviewImageThread()
+
+        Try
+
+            Dim strImageUrl As String = Me.Invoke(New Func(Of String)(Function() Main.GetDetailText(CType(Me.lvwResults.SelectedItems(0).Tag, XmlNode), "ImageUrlSmall")))
+            Dim objImage As Image = Main.LoadImageFromWeb(strImageUrl, Me.RequestTimeout)
+            Me.Invoke(New MethodInvoker(Sub() If Me.ShowPreview Then Me.picPreview.Image = objImage))
+
+        Catch ex As Exception
+            ' no preview when the image cannot be loaded or the selection is gone
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region " Search helpers "
+
+    ''' <summary>
+    ''' The search text for a folder: its name, after its parent's name while IncludeParentFolder
+    ''' is on.
+    ''' </summary>
+    Private Function GetQueryFromFolderName(ByVal strPath As String) As String
+
+        ' GetLastFolderName splits at backslashes
+        strPath = strPath.Replace("/", "\")
+        Dim strQuery As String = Main.GetLastFolderName(strPath)
+
+        If Me.IncludeParentFolder AndAlso InStrRev(strPath, "\") > 0 Then
+            strQuery = Trim(Main.GetLastFolderName(Strings.Left(strPath, InStrRev(strPath, "\") - 1)) & " " & strQuery)
+        End If
+
+        Return strQuery
+
+    End Function
+
+    ''' <summary>
+    ''' While "Don't show undeliverable items" is checked, an item that the shop says is not
+    ''' available or out of print is left out.
+    ''' </summary>
+    Private Function IsAvailable(ByVal strAvailability As String) As Boolean
+
+        If Not Me.chkDontShowUndeliverable.Checked Then Return True
+        strAvailability = strAvailability.ToLower
+        Return InStr(strAvailability, "not available") = 0 And InStr(strAvailability, "out of print") = 0
+
+    End Function
+
+#End Region
+
+#Region " Details "
+
+    ''' <summary>
+    ''' Fills the overview, tracks, reviews, images and XML pages from the selected result's node.
+    ''' </summary>
+    Private Sub PopulateDetails()
+
+        Dim objNode As XmlNode = CType(Me.lvwResults.SelectedItems(0).Tag, XmlNode)
+        Dim objChild As XmlNode
+        Dim objItem As ListViewItem
+
+        ' overview: books name their authors, everything else its artists
+        Dim strArtist As String = ""
+        For Each objChild In objNode.SelectNodes("Artists/Artist | Authors/Author")
+            strArtist = strArtist & IIf(strArtist = "", "", ", ") & Main.GetDetailText(objChild.InnerText)
+        Next
+        Me.lblArtist.Text = strArtist
+        Me.lblTitle.Text = Main.GetDetailText(objNode, "ProductName")
+        Me.lblManufacturer.Text = Main.GetDetailText(objNode, "Manufacturer")
+        Me.lblReleaseDate.Text = Main.GetDetailText(objNode, "ReleaseDate")
+        Me.lblMedia.Text = Main.GetDetailText(objNode, "Media")
+        Me.lblPrice.Text = Main.GetDetailText(objNode, "OurPrice")
+
+        ' rating: the stars of the rounded average rating
+        Dim strRating As String = Main.GetDetailText(objNode, "Reviews/AvgCustomerRating")
+        If strRating = "" Then
+            Me.picRating.Image = Nothing
+            Me.lblRating.Text = "No reviews"
+        Else
+            Me.picRating.Image = Me.objImageListReviewStars.Images(CInt(Int(Val(strRating) + 0.5)))
+            Me.lblRating.Text = strRating & " of 5 (" & Main.GetDetailText(objNode, "Reviews/TotalCustomerReviews") & " reviews)"
+        End If
+
+        ' buy it: the item's page in the shop
+        Me.objBuyIt.Text = Me.cmbProvider.Text
+        Me.objBuyIt.Links.Clear()
+        Me.objBuyIt.Links.Add(0, Me.objBuyIt.Text.Length, Main.GetDetailText(objNode, "@url"))
+
+        ' tracks
+        Me.lvwTracks.Items.Clear()
+        For Each objChild In objNode.SelectNodes("Tracks/Track")
+            objItem = Me.lvwTracks.Items.Add(CStr(Me.lvwTracks.Items.Count + 1))
+            objItem.SubItems.Add(Main.GetDetailText(objChild.InnerText))
+        Next
+
+        ' reviews: the text is kept in the tag until the review is selected
+        Me.lvwReviews.Items.Clear()
+        Me.txtReview.Text = ""
+        For Each objChild In objNode.SelectNodes("Reviews/CustomerReview")
+            objItem = Me.lvwReviews.Items.Add("", CInt(Val(Main.GetDetailText(objChild, "Rating"))))
+            objItem.SubItems.Add(Main.GetDetailText(objChild, "Reviewer"))
+            objItem.SubItems.Add(Main.GetDetailText(objChild, "Summary"))
+            objItem.Tag = Main.GetDetailText(objChild, "Comment")
+        Next
+
+        ' images: one row for each cover there is, the largest one on the overview
+        Dim objBoxes() As PictureBox = {Me.picCoverLarge, Me.picCoverMedium, Me.picCoverSmall}
+        Dim strSizes() As String = {"Large", "Medium", "Small"}
+        Dim intImage As Integer
+        Me.lvwImages.Items.Clear()
+        Me.picCoverOverview.Image = Nothing
+        For intImage = 0 To 2
+            Dim strUrl As String = Main.GetDetailText(objNode, "ImageUrl" & strSizes(intImage))
+            Dim objImage As Image = Nothing
+            Try
+                If strUrl <> "" Then objImage = Main.LoadImageFromWeb(strUrl, Me.RequestTimeout)
+            Catch ex As Exception
+                ' a cover that cannot be loaded is left out
+            End Try
+            objBoxes(intImage).Image = objImage
+            If Not objImage Is Nothing Then
+                If Me.picCoverOverview.Image Is Nothing Then Me.picCoverOverview.Image = objImage
+                objItem = Me.lvwImages.Items.Add(strSizes(intImage) & " (" & objImage.Width & " x " & objImage.Height & ")")
+                If objImage.RawFormat.Equals(Imaging.ImageFormat.Gif) Then
+                    objItem.SubItems.Add("gif")
+                ElseIf objImage.RawFormat.Equals(Imaging.ImageFormat.Png) Then
+                    objItem.SubItems.Add("png")
+                Else
+                    objItem.SubItems.Add("jpg")
+                End If
+                objItem.Tag = strSizes(intImage)
+            End If
+        Next
+        Me.picCoverLarge.Tag = Main.GetDetailText(objNode, "ImageUrlLarge")
+
+        ' xml: shown indented, and kept as a document for saving
+        Dim objDocument As New XmlDocument
+        objDocument.LoadXml(objNode.OuterXml)
+        Dim objText As New StringWriter
+        Dim objWriter As New XmlTextWriter(objText)
+        objWriter.Formatting = Formatting.Indented
+        objDocument.Save(objWriter)
+        Me.txtExport.Text = objText.ToString
+        Me.txtExport.Tag = objDocument
+
+    End Sub
+
+    ''' <summary>
+    ''' The default file name of an export ("image", "tracks" or "xml") from its scheme, with <A>
+    ''' replaced by the artist and <B> by the album.
+    ''' </summary>
+    Private Function GetDefaultName(ByVal strKind As String) As String
+
+        Dim strScheme As String = ""
+        Select Case strKind
+            Case "image" : strScheme = Me.ExportSchemeImages
+            Case "tracks" : strScheme = Me.ExportSchemeTracks
+            Case "xml" : strScheme = Me.ExportSchemeXML
+        End Select
+
+        Return Main.RemoveIllegalChars(strScheme.Replace("<A>", Me.lblArtist.Text).Replace("<B>", Me.lblTitle.Text))
+
+    End Function
 
 #End Region
 

@@ -6,6 +6,28 @@ Partial Public Class frmWizard
 	Dim m_objResultsXML As Xml.XmlDocument
 	
 #Region " Windows Form Designer generated code "
+	
+	Public Sub New()
+		MyBase.New()
+		
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+		
+	End Sub
+	
+	'Form overrides dispose to clean up the component list.
+	Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing Then
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	
 	Friend WithEvents tabWelcome As System.Windows.Forms.TabControl
 	Friend WithEvents tabCriteria As System.Windows.Forms.TabControl
 	Friend WithEvents cmbCatalog As System.Windows.Forms.ComboBox
@@ -24,6 +46,81 @@ Partial Public Class frmWizard
 	Friend WithEvents cmbTime As System.Windows.Forms.ComboBox
 	Friend WithEvents cmbResults As System.Windows.Forms.ComboBox
 	Friend WithEvents chkDontShowUndeliverable As System.Windows.Forms.CheckBox
+	Friend WithEvents pnlHeader As System.Windows.Forms.Panel
+	Friend WithEvents lblTitle2 As System.Windows.Forms.Label
+	Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+	Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+	Friend WithEvents pnlButtons As System.Windows.Forms.Panel
+	Friend WithEvents btnOptions As System.Windows.Forms.Button
+	Friend WithEvents pageAbout As System.Windows.Forms.TabPage
+	Friend WithEvents lblAboutCopyright As System.Windows.Forms.LinkLabel
+	Friend WithEvents Label3 As System.Windows.Forms.Label
+	Friend WithEvents txtAboutThanks As System.Windows.Forms.TextBox
+	Friend WithEvents lblAboutThanks As System.Windows.Forms.Label
+	Friend WithEvents lblAboutVersion As System.Windows.Forms.Label
+	Friend WithEvents lblAboutTitle As System.Windows.Forms.Label
+	Friend WithEvents picAboutIcon As System.Windows.Forms.PictureBox
+	Friend WithEvents pageLicense As System.Windows.Forms.TabPage
+	Friend WithEvents txtLicence As System.Windows.Forms.TextBox
+	Friend WithEvents pageCriteria As System.Windows.Forms.TabPage
+	Friend WithEvents lblTime As System.Windows.Forms.Label
+	Friend WithEvents lblResults As System.Windows.Forms.Label
+	Friend WithEvents btnBrowse As System.Windows.Forms.Button
+	Friend WithEvents lblKeywords As System.Windows.Forms.Label
+	Friend WithEvents lblCatalog As System.Windows.Forms.Label
+	Friend WithEvents lblProvider As System.Windows.Forms.Label
+	Friend WithEvents pageResults As System.Windows.Forms.TabPage
+	Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+	Friend WithEvents picToggleLeft As System.Windows.Forms.PictureBox
+	Friend WithEvents picToggleRight As System.Windows.Forms.PictureBox
+	Friend WithEvents lvwPreviewContainer As System.Windows.Forms.ListView
+	Friend WithEvents picTogglePreview As System.Windows.Forms.PictureBox
+	Friend WithEvents objFolderBrowser As System.Windows.Forms.FolderBrowserDialog
+	Friend WithEvents pageOverview As System.Windows.Forms.TabPage
+	Friend WithEvents lblPrice As System.Windows.Forms.Label
+	Friend WithEvents lblPriceDesc As System.Windows.Forms.Label
+	Friend WithEvents lblBuyItDesc As System.Windows.Forms.Label
+	Friend WithEvents objBuyIt As System.Windows.Forms.LinkLabel
+	Friend WithEvents ctxBuyIt As System.Windows.Forms.ContextMenu
+	Friend WithEvents mnuBuyItOpen As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+	Friend WithEvents mnBuyItCopyShortcut As System.Windows.Forms.MenuItem
+	Friend WithEvents lblRating As System.Windows.Forms.Label
+	Friend WithEvents picRating As System.Windows.Forms.PictureBox
+	Friend WithEvents lblRatingDesc As System.Windows.Forms.Label
+	Friend WithEvents lblMedia As System.Windows.Forms.Label
+	Friend WithEvents lblReleaseDate As System.Windows.Forms.Label
+	Friend WithEvents lblMediaDesc As System.Windows.Forms.Label
+	Friend WithEvents lblReleaseDateDesc As System.Windows.Forms.Label
+	Friend WithEvents lblManufacturerDesc As System.Windows.Forms.Label
+	Friend WithEvents lblManufacturer As System.Windows.Forms.Label
+	Friend WithEvents lblTitle As System.Windows.Forms.Label
+	Friend WithEvents lblArtist As System.Windows.Forms.Label
+	Friend WithEvents picCoverOverview As System.Windows.Forms.PictureBox
+	Friend WithEvents pageTracks As System.Windows.Forms.TabPage
+	Friend WithEvents btnSaveTracks As System.Windows.Forms.Button
+	Friend WithEvents lvwTracks As System.Windows.Forms.ListView
+	Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+	Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+	Friend WithEvents pageReviews As System.Windows.Forms.TabPage
+	Friend WithEvents lvwReviews As System.Windows.Forms.ListView
+	Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+	Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+	Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+	Friend WithEvents objImageListReviewStars As System.Windows.Forms.ImageList
+	Friend WithEvents txtReview As System.Windows.Forms.TextBox
+	Friend WithEvents pageImages As System.Windows.Forms.TabPage
+	Friend WithEvents lvwImages As System.Windows.Forms.ListView
+	Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+	Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+	Friend WithEvents btnSaveImage As System.Windows.Forms.Button
+	Friend WithEvents picCoverSmall As System.Windows.Forms.PictureBox
+	Friend WithEvents picCoverMedium As System.Windows.Forms.PictureBox
+	Friend WithEvents picCoverLarge As System.Windows.Forms.PictureBox
+	Friend WithEvents pageExport As System.Windows.Forms.TabPage
+	Friend WithEvents btnSaveXML As System.Windows.Forms.Button
+	Friend WithEvents txtExport As System.Windows.Forms.TextBox
+	Friend WithEvents objSaveFileDialog As System.Windows.Forms.SaveFileDialog
 #End Region
 	
 	Private Sub LoadSettings()
@@ -36,8 +133,8 @@ Partial Public Class frmWizard
 		If mbooSetup.GetInteger("Settings", "RememberWindow", 1) = 1 Then
             Left = mbooSetup.GetInteger("Settings", "WindowX", DesktopLocation.X)
             Top = mbooSetup.GetInteger("Settings", "WindowY", DesktopLocation.Y)
-            Width = mbooSetup.GetInteger("Settings", "WindowW", DefaultSize.Width)
-            Height = mbooSetup.GetInteger("Settings", "WindowH", DefaultSize.Height)
+            Width = mbooSetup.GetInteger("Settings", "WindowW", Size.Width)
+            Height = mbooSetup.GetInteger("Settings", "WindowH", Size.Height)
         End If
 
         Dim intItem As Integer
