@@ -9,6 +9,8 @@ Public Class IniFile
 
     Public Sub New(ByVal strPath As String)
         m_strPath = strPath
+        ' written as key=value, the way Windows' profile functions write it
+        m_objParser.Parser.Configuration.AssigmentSpacer = ""
     End Sub
 
     Private Function ReadData() As IniParser.Model.IniData

@@ -285,7 +285,7 @@ Partial Public Class frmWizard
     Private Sub frmWizard_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         ' check if form should be minimized to tray
-        If Me.MinimizeToTray AndAlso Me.WindowState = FormWindowState.Minimized Then
+        If Me.MinimizeToTray AndAlso Me.WindowState = FormWindowState.Minimized AndAlso Not Me.m_objNotifyIcon.Visible Then
 
             ' hide form
             Me.Hide()
@@ -1105,18 +1105,19 @@ Partial Public Class frmWizard
 
     ''' <summary>
     ''' Despite its name, this handles DoubleClick. WindowState is set after Show to restore the
-    ''' form from minimized.
+    ''' form from minimized. The icon goes last: showing a form that is still minimized raises
+    ''' Resize, which hides it into the tray only while the icon is not there yet.
     ''' </summary>
     Public Sub m_objNotifyIcon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_objNotifyIcon.DoubleClick
-
-        ' remove icon from tray
-        Me.m_objNotifyIcon.Visible = False
 
         ' show form
         Me.Show()
 
         ' insert to foreground
         Me.WindowState = FormWindowState.Normal
+
+        ' remove icon from tray
+        Me.m_objNotifyIcon.Visible = False
 
     End Sub
 
