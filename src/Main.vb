@@ -158,9 +158,9 @@ Module Main
     End Function
 
     Function FixPath(ByVal strPath As String) As String
-        ' Adds a backslash only when it is missing: "C:\x" gives "C:\x\", and an empty path gives
-        ' "\".
-        FixPath = strPath & IIf(Right(strPath, 1) = "\", "", "\")
+        ' Adds the folder separator only when it is missing: on Windows "C:\x" gives "C:\x\", and an
+        ' empty path gives "\".
+        FixPath = strPath & IIf(Right(strPath, 1) = IO.Path.DirectorySeparatorChar, "", IO.Path.DirectorySeparatorChar)
     End Function
 #End Region
 

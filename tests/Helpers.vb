@@ -93,6 +93,26 @@ Module Helpers
         timer.Start()
     End Sub
 
+    ''' <summary>
+    ''' Runs xdotool's commands on the screen while the message loop runs, as for a user; the loop
+    ''' ends half a second after xdotool.
+    ''' </summary>
+    Public Sub RunXdotool(ByVal script As String)
+        Dim context As New ApplicationContext
+        Dim xdotool As Process = Process.Start("xdotool", script)
+        Dim ticksAfter As Integer = 0
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   If xdotool.HasExited Then ticksAfter += 1
+                                   If ticksAfter = 5 Then
+                                       timer.Stop()
+                                       context.ExitThread()
+                                   End If
+                               End Sub
+        timer.Start()
+        Application.Run(context)
+    End Sub
+
     Public Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim deadline As Date = Now.AddSeconds(20)
         Do Until condition() OrElse Now > deadline

@@ -32,7 +32,7 @@ Public Class StartTests
             Dim manifest As New Xml.XmlDocument
             manifest.Load(exe & ".manifest")
             Assert.Equal("Microsoft.Windows.Common-Controls", manifest.SelectSingleNode("//*[local-name()='dependentAssembly']/*").Attributes("name").Value)
-            Dim again As Process = Process.Start(New ProcessStartInfo("pgrep", "-f " & exe) With {.UseShellExecute = False})
+            Dim again As Process = Process.Start(New ProcessStartInfo("pgrep", "-f " & exe) With {.UseShellExecute = False, .RedirectStandardOutput = True})
             again.WaitForExit()
             Assert.Equal(0, again.ExitCode)
         Finally
