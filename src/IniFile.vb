@@ -32,7 +32,7 @@ Public Class IniFile
     Public Sub WriteString(ByVal strSection As String, ByVal strKey As String, ByVal strValue As String)
         Dim objData As IniParser.Model.IniData = ReadData()
         objData(strSection)(strKey) = strValue
-        m_objParser.WriteFile(m_strPath, objData)
+        m_objParser.WriteFile(m_strPath, objData, New System.Text.UTF8Encoding(False))
     End Sub
 
     Public Sub WriteInteger(ByVal strSection As String, ByVal strKey As String, ByVal intValue As Integer)

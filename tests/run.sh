@@ -12,7 +12,7 @@ if [ -z "${DISPLAY:-}" ]; then
   trap 'kill $wm $xvfb' EXIT
   sleep 1
 fi
-export MONO_IOMAP=all
+export MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf"
 log=$(mktemp)
 status=0
 mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Debug/net48/Tests.dll \
