@@ -281,6 +281,7 @@ Partial Public Class frmWizard
 
     ''' <summary>
     ''' Hiding removes the form from the taskbar, and the tray icon's double-click brings it back.
+    ''' While the icon is in the tray the form is hidden already; showing it again raises Resize.
     ''' </summary>
     Private Sub frmWizard_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
