@@ -39,8 +39,15 @@ Module Main
             .Timeout = intTimeout
         End With
         objResp = objURL.GetResponse
-        img = Image.FromStream(objResp.GetResponseStream)
-        objResp.Close()
+        ' The image needs its stream for as long as it lives, so it reads a copy that stays open.
+        Dim objData As New IO.MemoryStream
+        Try
+            objResp.GetResponseStream.CopyTo(objData)
+        Finally
+            objResp.Close()
+        End Try
+        objData.Position = 0
+        img = Image.FromStream(objData)
         ' A 1x1 image is treated as no image, and Nothing is returned.
         If img.Size.Width = 1 And img.Size.Height = 1 Then
             Return Nothing
@@ -121,6 +128,7 @@ Module Main
         objStream = objReader.GetManifestResourceStream(strName)
         ReDim objToRead(objStream.Length - 1)
         objStream.Read(objToRead, 0, objStream.Length)
+        objStream.Close()
         strContent = objEncoder.GetString(objToRead)
         objDoc = New Xml.XmlDocument
         objDoc.LoadXml(strContent)

@@ -333,8 +333,8 @@ Partial Public Class frmWizard
         With e.Graphics
             ' A dark line with a light line just below it draws an etched separator along the
             ' bottom edge.
-            .DrawLine(New Pen(SystemColors.ControlDark), 0, Me.pnlHeader.Height - 2, Me.pnlHeader.Width, Me.pnlHeader.Height - 2)
-            .DrawLine(New Pen(SystemColors.ControlLightLight), 0, Me.pnlHeader.Height - 1, Me.pnlHeader.Width, Me.pnlHeader.Height - 1)
+            .DrawLine(SystemPens.ControlDark, 0, Me.pnlHeader.Height - 2, Me.pnlHeader.Width, Me.pnlHeader.Height - 2)
+            .DrawLine(SystemPens.ControlLightLight, 0, Me.pnlHeader.Height - 1, Me.pnlHeader.Width, Me.pnlHeader.Height - 1)
         End With
 
     End Sub
@@ -360,8 +360,8 @@ Partial Public Class frmWizard
 
         With e.Graphics
             ' Same etched separator, drawn along the top edge.
-            .DrawLine(New Pen(SystemColors.ControlDark), 0, 0, Me.pnlButtons.Width, 0)
-            .DrawLine(New Pen(SystemColors.ControlLightLight), 0, 1, Me.pnlButtons.Width, 1)
+            .DrawLine(SystemPens.ControlDark, 0, 0, Me.pnlButtons.Width, 0)
+            .DrawLine(SystemPens.ControlLightLight, 0, 1, Me.pnlButtons.Width, 1)
         End With
 
     End Sub
@@ -513,7 +513,7 @@ Partial Public Class frmWizard
             .CheckFileExists = False
             .CheckPathExists = True
             .DefaultExt = "." + strExtension
-            .FileName = Me.GetDefaultName("image") + ".jpg"
+            .FileName = Me.GetDefaultName("image") + "." + strExtension
             .Filter = "All files (*.*)|*.*"
             .FilterIndex = 0
             ' With RestoreDirectory False the current directory follows the last save folder, so
@@ -541,6 +541,7 @@ Partial Public Class frmWizard
                     Case "gif" : objBitmap.Save(.FileName, System.Drawing.Imaging.ImageFormat.Gif)
                     Case "png" : objBitmap.Save(.FileName, System.Drawing.Imaging.ImageFormat.Png)
                 End Select
+                objBitmap.Dispose()
             End If
         End With
 
@@ -833,6 +834,7 @@ Partial Public Class frmWizard
         Kill(strFileName)
 
         ' dispose variables
+        objBitmap.Dispose()
         objBitmap = Nothing
 
         strFileName = Nothing
@@ -872,6 +874,7 @@ Partial Public Class frmWizard
         Kill(strFileName)
 
         ' dispose variables
+        objBitmap.Dispose()
         objBitmap = Nothing
 
         strFileName = Nothing

@@ -426,7 +426,7 @@ Partial Public Class frmWizard
 		
         For intPage = 1 To intTotal
             strRequest = "http://" & strServer & "/onca/xml3?t=" & strAssociate & "&dev-t=" & _
-                strProviderKey & "&KeywordSearch=" & strKeywords & "&mode=" & _
+                strProviderKey & "&KeywordSearch=" & Uri.EscapeDataString(strKeywords) & "&mode=" & _
                 strMode & "&type=heavy&page=" & intPage & "&locale=" & strLocale & "&f=xml"
             Try
                 objRequest = System.Net.WebRequest.Create(strRequest)
@@ -451,11 +451,16 @@ Partial Public Class frmWizard
 			Catch objException As Exception
                 pgsSearchProgress.Visible = False
                 Cursor = objCursor
+                MessageBox.Show(Me, objException.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
+            Finally
+                ' A failed read still releases the connection for the next request.
+                If Not objRead Is Nothing Then objRead.Close()
+                If Not objResponse Is Nothing Then objResponse.Close()
             End Try
 			
-            ' An error reply leaves both counts at 0, so the TotalPages check at the end of this
-            ' page never matches and paging continues up to the planned count.
+            ' An error reply has no more pages: its page count is this page, so the TotalPages
+            ' check at the end of this page ends the search.
             objNodes = m_objResultsXML.SelectNodes("ProductInfo/Details")
             If Not objNodes Is Nothing Then
                 'Fix amount of results if error
@@ -463,7 +468,7 @@ Partial Public Class frmWizard
 				
                 If Not objErrorNode Is Nothing Then
                     intItems = 0
-                    intPages = 0
+                    intPages = intPage
                 Else
                     intItems = CInt(GetDetailText(m_objResultsXML, "ProductInfo/TotalResults"))
                     intPages = CInt(GetDetailText(m_objResultsXML, "ProductInfo/TotalPages"))

@@ -34,6 +34,13 @@ Public Class SearchTests
         wizard.btnNext.PerformClick()
         Assert.Equal(New String() {"Title", "Label", "Release Date", "Media", "Availability"}, Headers(wizard.lvwResults))
         Assert.Equal(New String() {"DVD (2 DVD)"}, Column(wizard.lvwResults, 3))
+
+        ' Keywords go into the request escaped, so an ampersand is searched for too.
+        wizard.btnBack.PerformClick()
+        wizard.cmbCatalog.SelectedIndex = 1
+        wizard.cmbKeywords.Text = "beethoven & mozart"
+        wizard.btnNext.PerformClick()
+        Assert.Equal(New String() {"Beethoven & Mozart: Quintets"}, Column(wizard.lvwResults, 1))
         CloseWizard(wizard)
     End Sub
 
@@ -58,7 +65,10 @@ Public Class SearchTests
 
     <Fact>
     Public Sub ASearchWithoutAMatchLeavesAnEmptyList()
-        Dim wizard As frmWizard = Search("nothing matches this", 0)
+        ' With "All", the service's error reply ends the paging at its first page.
+        Dim watch As Stopwatch = Stopwatch.StartNew()
+        Dim wizard As frmWizard = Search("nothing matches this", 0, "LastUsedResultCount=9")
+        Assert.InRange(watch.ElapsedMilliseconds, 0, 5000)
         Assert.True(wizard.tabResults.Visible)
         Assert.Equal(0, wizard.lvwResults.Items.Count)
         CloseWizard(wizard)
