@@ -68,7 +68,7 @@ Partial Public Class frmWizard
         Me.ctxBuyIt = New System.Windows.Forms.ContextMenu
         Me.mnuBuyItOpen = New System.Windows.Forms.MenuItem
         Me.MenuItem3 = New System.Windows.Forms.MenuItem
-        Me.mnBuyItCopyShortcut = New System.Windows.Forms.MenuItem
+        Me.mnuBuyItCopyShortcut = New System.Windows.Forms.MenuItem
         Me.lblRating = New System.Windows.Forms.Label
         Me.picRating = New System.Windows.Forms.PictureBox
         Me.lblRatingDesc = New System.Windows.Forms.Label
@@ -774,7 +774,7 @@ Partial Public Class frmWizard
         '
         'ctxBuyIt
         '
-        Me.ctxBuyIt.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuBuyItOpen, Me.MenuItem3, Me.mnBuyItCopyShortcut})
+        Me.ctxBuyIt.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuBuyItOpen, Me.MenuItem3, Me.mnuBuyItCopyShortcut})
         '
         'mnuBuyItOpen
         '
@@ -786,10 +786,10 @@ Partial Public Class frmWizard
         Me.MenuItem3.Index = 1
         Me.MenuItem3.Text = "-"
         '
-        'mnBuyItCopyShortcut
+        'mnuBuyItCopyShortcut
         '
-        Me.mnBuyItCopyShortcut.Index = 2
-        Me.mnBuyItCopyShortcut.Text = "Copy Shortcut"
+        Me.mnuBuyItCopyShortcut.Index = 2
+        Me.mnuBuyItCopyShortcut.Text = "Copy Shortcut"
         '
         'lblRating
         '

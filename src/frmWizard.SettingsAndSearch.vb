@@ -84,7 +84,7 @@ Partial Public Class frmWizard
 	Friend WithEvents ctxBuyIt As System.Windows.Forms.ContextMenu
 	Friend WithEvents mnuBuyItOpen As System.Windows.Forms.MenuItem
 	Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
-	Friend WithEvents mnBuyItCopyShortcut As System.Windows.Forms.MenuItem
+	Friend WithEvents mnuBuyItCopyShortcut As System.Windows.Forms.MenuItem
 	Friend WithEvents lblRating As System.Windows.Forms.Label
 	Friend WithEvents picRating As System.Windows.Forms.PictureBox
 	Friend WithEvents lblRatingDesc As System.Windows.Forms.Label

@@ -724,7 +724,7 @@ Partial Public Class frmWizard
 
     End Sub
 
-    Private Sub mnBuyItCopyShortcut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnBuyItCopyShortcut.Click
+    Private Sub mnuBuyItCopyShortcut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBuyItCopyShortcut.Click
 
         Clipboard.SetDataObject(Me.objBuyIt.Links(0).LinkData)
 
@@ -1108,11 +1108,11 @@ Partial Public Class frmWizard
 #Region " NotifyIcon "
 
     ''' <summary>
-    ''' Despite its name, this handles DoubleClick. WindowState is set after Show to restore the
-    ''' form from minimized. The icon goes last: showing a form that is still minimized raises
-    ''' Resize, which hides it into the tray only while the icon is not there yet.
+    ''' WindowState is set after Show to restore the form from minimized. The icon goes last:
+    ''' showing a form that is still minimized raises Resize, which hides it into the tray only
+    ''' while the icon is not there yet.
     ''' </summary>
-    Public Sub m_objNotifyIcon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_objNotifyIcon.DoubleClick
+    Public Sub m_objNotifyIcon_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_objNotifyIcon.DoubleClick
 
         ' show form
         Me.Show()

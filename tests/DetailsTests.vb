@@ -99,7 +99,7 @@ Public Class DetailsTests
     Public Sub CopiesTheShopLinkAndTheBbCode()
         Dim wizard As frmWizard = OpenDetails("live hamburg", 0, 0)
         Dim link As String = wizard.objBuyIt.Links(0).LinkData
-        wizard.mnBuyItCopyShortcut.PerformClick()
+        wizard.mnuBuyItCopyShortcut.PerformClick()
         Assert.Equal(link, Clipboard.GetText())
 
         ShowPage(wizard, wizard.pageTracks)

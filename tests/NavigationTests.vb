@@ -123,7 +123,7 @@ Public Class NavigationTests
         WaitFor(Function() Not wizard.Visible)
         Assert.False(wizard.Visible)
         Assert.True(wizard.m_objNotifyIcon.Visible, "hidden in the tray")
-        wizard.m_objNotifyIcon_Click(wizard.m_objNotifyIcon, EventArgs.Empty)
+        wizard.m_objNotifyIcon_DoubleClick(wizard.m_objNotifyIcon, EventArgs.Empty)
         WaitFor(Function() wizard.WindowState = FormWindowState.Normal)
         Assert.True(wizard.Visible, "back from the tray")
         Assert.Equal(FormWindowState.Normal, wizard.WindowState)
