@@ -9,9 +9,9 @@ Module Main
         ' - Start again
         If Not FileExists(Application.ExecutablePath & ".manifest") Then
             ' XPStyles are always a good idea!
-            Dim mdxml As Xml.XmlDocument
-            mdxml = GetEmbeddedXML("acs.default.manifest")
-            mdxml.Save(Application.ExecutablePath & ".manifest")
+            Dim objManifest As Xml.XmlDocument
+            objManifest = GetEmbeddedXML("acs.default.manifest")
+            objManifest.Save(Application.ExecutablePath & ".manifest")
             System.IO.File.SetAttributes(Application.ExecutablePath & ".manifest", IO.FileAttributes.Hidden)
             ' The manifest is only read when a process starts, so a fresh copy is launched and
             ' this one ends. The hidden file still counts for FileExists, so the restart happens
@@ -31,14 +31,14 @@ Module Main
     Function LoadImageFromWeb(ByVal strURL As String, ByVal intTimeout As Integer) As Image
         Dim img As Image = Nothing
 
-        Dim objURL As Net.WebRequest
+        Dim objRequest As Net.WebRequest
         Dim objResp As Net.WebResponse
-        objURL = Net.WebRequest.Create(strURL)
-        With objURL
+        objRequest = Net.WebRequest.Create(strURL)
+        With objRequest
             .Method = "GET"
             .Timeout = intTimeout
         End With
-        objResp = objURL.GetResponse
+        objResp = objRequest.GetResponse
         ' The image needs its stream for as long as it lives, so it reads a copy that stays open.
         Dim objData As New IO.MemoryStream
         Try
@@ -115,17 +115,17 @@ Module Main
     End Function
 
     Public Function GetEmbeddedXML(ByVal strName As String) As Xml.XmlDocument
-        Dim objReader As Reflection.Assembly
+        Dim objAssembly As Reflection.Assembly
         Dim objStream As System.IO.Stream
         Dim objToRead As Byte()
         Dim objEncoder As System.Text.ASCIIEncoding
         Dim strContent As String
         Dim objDoc As Xml.XmlDocument
 
-        objReader = Reflection.Assembly.GetExecutingAssembly
+        objAssembly = Reflection.Assembly.GetExecutingAssembly
         objEncoder = New System.Text.ASCIIEncoding
 
-        objStream = objReader.GetManifestResourceStream(strName)
+        objStream = objAssembly.GetManifestResourceStream(strName)
         ReDim objToRead(objStream.Length - 1)
         objStream.Read(objToRead, 0, objStream.Length)
         objStream.Close()

@@ -124,108 +124,108 @@ Partial Public Class frmWizard
 #End Region
 	
 	Private Sub LoadSettings()
-		Dim mstrConfigFile As Object
+		Dim strConfigFile As String
         ' The settings file sits beside the executable, named as its full path plus ".settings".
-        mstrConfigFile = Application.ExecutablePath & ".settings"
-		Dim mbooSetup As New IniFile(mstrConfigFile)
+        strConfigFile = Application.ExecutablePath & ".settings"
+		Dim objSettings As New IniFile(strConfigFile)
 		
 		' RememberWindow is only read here, never written; a missing key counts as 1.
-		If mbooSetup.GetInteger("Settings", "RememberWindow", 1) = 1 Then
-            Left = mbooSetup.GetInteger("Settings", "WindowX", DesktopLocation.X)
-            Top = mbooSetup.GetInteger("Settings", "WindowY", DesktopLocation.Y)
-            Width = mbooSetup.GetInteger("Settings", "WindowW", Size.Width)
-            Height = mbooSetup.GetInteger("Settings", "WindowH", Size.Height)
+		If objSettings.GetInteger("Settings", "RememberWindow", 1) = 1 Then
+            Left = objSettings.GetInteger("Settings", "WindowX", DesktopLocation.X)
+            Top = objSettings.GetInteger("Settings", "WindowY", DesktopLocation.Y)
+            Width = objSettings.GetInteger("Settings", "WindowW", Size.Width)
+            Height = objSettings.GetInteger("Settings", "WindowH", Size.Height)
         End If
 
         Dim intItem As Integer
-		Dim chrItem As String
+		Dim strItem As String
         intItem = 0
         ' Reads keyword00, keyword01, ... and stops at the first missing or empty entry, so a gap
         ' hides every later keyword.
         Do
-            chrItem = mbooSetup.GetString("MRU", "keyword" & Format(intItem, "00"), "")
-            If chrItem = "" Then
+            strItem = objSettings.GetString("MRU", "keyword" & Format(intItem, "00"), "")
+            If strItem = "" Then
                 Exit Do
             End If
-            cmbKeywords.Items.Add(chrItem)
+            cmbKeywords.Items.Add(strItem)
             intItem = intItem + 1
         Loop
 		
 		Dim intShowWelcome As Integer
-		intShowWelcome = mbooSetup.GetInteger("Settings", "ShowWelcome", 1)
+		intShowWelcome = objSettings.GetInteger("Settings", "ShowWelcome", 1)
         ' Any stored value other than 1 turns the welcome screen off.
         Me.ShowWelcomeScreen = IIf(intShowWelcome = 1, True, False)
 		chkDontShowWelcome.Checked = Not Me.ShowWelcomeScreen
 		
 		' Each stored index must lie within its combo's items; assigning an out-of-range
 		' SelectedIndex throws.
-		cmbProvider.SelectedIndex = mbooSetup.GetInteger("Settings", "LastUsedProvider", 0)
-		cmbCatalog.SelectedIndex = mbooSetup.GetInteger("Settings", "LastUsedCatalog", 0)
-		cmbResults.SelectedIndex = mbooSetup.GetInteger("Settings", "LastUsedResultCount", 0)
-		cmbTime.SelectedIndex = mbooSetup.GetInteger("Settings", "LastUsedSearchTime", 0)
+		cmbProvider.SelectedIndex = objSettings.GetInteger("Settings", "LastUsedProvider", 0)
+		cmbCatalog.SelectedIndex = objSettings.GetInteger("Settings", "LastUsedCatalog", 0)
+		cmbResults.SelectedIndex = objSettings.GetInteger("Settings", "LastUsedResultCount", 0)
+		cmbTime.SelectedIndex = objSettings.GetInteger("Settings", "LastUsedSearchTime", 0)
 		
 		Dim intShowPreview As Integer
-		intShowPreview = mbooSetup.GetInteger("Settings", "ShowPreview", 1)
+		intShowPreview = objSettings.GetInteger("Settings", "ShowPreview", 1)
         Me.ShowPreview = IIf(intShowPreview = 1, True, False)
 		
 		Dim intAsk As Integer
-		intAsk = mbooSetup.GetInteger("Settings", "AskBeforeClosing", 1)
+		intAsk = objSettings.GetInteger("Settings", "AskBeforeClosing", 1)
         Me.AskBeforeClosing = IIf(intAsk = 1, True, False)
 
         Dim intShowUndeliverable As Integer
-        intShowUndeliverable = mbooSetup.GetInteger("Settings", "ShowUndeliverable", 1)
+        intShowUndeliverable = objSettings.GetInteger("Settings", "ShowUndeliverable", 1)
         ' The setting is stored positively while the checkbox is the negation, so 1 means
         ' unchecked.
         chkDontShowUndeliverable.Checked = Not (IIf(intShowUndeliverable = 1, True, False))
 
-        Me.IncludeParentFolder = IIf(mbooSetup.GetInteger("Settings", "IncludeParentFolder", 0) = 1, True, False)
-        Me.MinimizeToTray = IIf(mbooSetup.GetInteger("Settings", "MinimizeToTray", 0) = 1, True, False)
+        Me.IncludeParentFolder = IIf(objSettings.GetInteger("Settings", "IncludeParentFolder", 0) = 1, True, False)
+        Me.MinimizeToTray = IIf(objSettings.GetInteger("Settings", "MinimizeToTray", 0) = 1, True, False)
 
         ' WebRequest.Timeout is in milliseconds; the default 120000 is two minutes per page
         ' request.
-        Me.RequestTimeout = mbooSetup.GetInteger("Settings", "RequestTimeout", 120000)
+        Me.RequestTimeout = objSettings.GetInteger("Settings", "RequestTimeout", 120000)
 
-        Me.ExportSchemeImages = mbooSetup.GetString("Settings", "ImageExportScheme", "<A> - <B>")
-        Me.ExportSchemeTracks = mbooSetup.GetString("Settings", "TracksExportScheme", "<A> - <B>")
-        Me.ExportSchemeXML = mbooSetup.GetString("Settings", "XMLExportScheme", "<A> - <B>")
+        Me.ExportSchemeImages = objSettings.GetString("Settings", "ImageExportScheme", "<A> - <B>")
+        Me.ExportSchemeTracks = objSettings.GetString("Settings", "TracksExportScheme", "<A> - <B>")
+        Me.ExportSchemeXML = objSettings.GetString("Settings", "XMLExportScheme", "<A> - <B>")
     End Sub
     Private Sub SaveSettings()
-		Dim mstrConfigFile As Object
-        mstrConfigFile = Application.ExecutablePath & ".settings"
-		Dim mbooSetup As New IniFile(mstrConfigFile)
+		Dim strConfigFile As String
+        strConfigFile = Application.ExecutablePath & ".settings"
+		Dim objSettings As New IniFile(strConfigFile)
 		
 		Dim intItem As Integer
         ' Entries are written as keyword00 upward in list order, matching the order LoadSettings
         ' reads them back.
         For intItem = 0 To cmbKeywords.Items.Count - 1
-			mbooSetup.WriteString("MRU", "keyword" & Format(intItem, "00"), CStr(cmbKeywords.Items.Item(intItem)))
+			objSettings.WriteString("MRU", "keyword" & Format(intItem, "00"), CStr(cmbKeywords.Items.Item(intItem)))
 		Next intItem
 		
-        mbooSetup.WriteInteger("Settings", "ShowWelcome", CInt(IIf(Me.ShowWelcomeScreen, 1, 0)))
+        objSettings.WriteInteger("Settings", "ShowWelcome", CInt(IIf(Me.ShowWelcomeScreen, 1, 0)))
 		
-		mbooSetup.WriteInteger("Settings", "LastUsedProvider", cmbProvider.SelectedIndex)
-		mbooSetup.WriteInteger("Settings", "LastUsedCatalog", cmbCatalog.SelectedIndex)
-		mbooSetup.WriteInteger("Settings", "LastUsedResultCount", cmbResults.SelectedIndex)
-		mbooSetup.WriteInteger("Settings", "LastUsedSearchTime", cmbTime.SelectedIndex)
+		objSettings.WriteInteger("Settings", "LastUsedProvider", cmbProvider.SelectedIndex)
+		objSettings.WriteInteger("Settings", "LastUsedCatalog", cmbCatalog.SelectedIndex)
+		objSettings.WriteInteger("Settings", "LastUsedResultCount", cmbResults.SelectedIndex)
+		objSettings.WriteInteger("Settings", "LastUsedSearchTime", cmbTime.SelectedIndex)
 		
 		' Inverted to match LoadSettings: an unchecked "don't show" box stores 1.
-		mbooSetup.WriteInteger("Settings", "ShowUndeliverable", CInt(IIf(chkDontShowUndeliverable.Checked, 0, 1)))
-		mbooSetup.WriteInteger("Settings", "ShowPreview", CInt(IIf(Me.ShowPreview, 1, 0)))
+		objSettings.WriteInteger("Settings", "ShowUndeliverable", CInt(IIf(chkDontShowUndeliverable.Checked, 0, 1)))
+		objSettings.WriteInteger("Settings", "ShowPreview", CInt(IIf(Me.ShowPreview, 1, 0)))
 		
 		' Window bounds are saved only while RememberWindow is 1, the same condition LoadSettings
 		' uses to restore them.
-		If mbooSetup.GetInteger("Settings", "RememberWindow", 1) = 1 Then
-            mbooSetup.WriteInteger("Settings", "WindowX", Location.X)
-            mbooSetup.WriteInteger("Settings", "WindowY", Location.Y)
-            mbooSetup.WriteInteger("Settings", "WindowW", Size.Width)
-            mbooSetup.WriteInteger("Settings", "WindowH", Size.Height)
+		If objSettings.GetInteger("Settings", "RememberWindow", 1) = 1 Then
+            objSettings.WriteInteger("Settings", "WindowX", Location.X)
+            objSettings.WriteInteger("Settings", "WindowY", Location.Y)
+            objSettings.WriteInteger("Settings", "WindowW", Size.Width)
+            objSettings.WriteInteger("Settings", "WindowH", Size.Height)
         End If
 
-        mbooSetup.WriteInteger("Settings", "RequestTimeout", Me.RequestTimeout)
+        objSettings.WriteInteger("Settings", "RequestTimeout", Me.RequestTimeout)
 
-        mbooSetup.WriteString("Settings", "ImageExportScheme", Me.ExportSchemeImages)
-        mbooSetup.WriteString("Settings", "TracksExportScheme", Me.ExportSchemeTracks)
-        mbooSetup.WriteString("Settings", "XMLExportScheme", Me.ExportSchemeXML)
+        objSettings.WriteString("Settings", "ImageExportScheme", Me.ExportSchemeImages)
+        objSettings.WriteString("Settings", "TracksExportScheme", Me.ExportSchemeTracks)
+        objSettings.WriteString("Settings", "XMLExportScheme", Me.ExportSchemeXML)
     End Sub
 	''' <summary>
 	''' Steps 0 to 3 map to the welcome, criteria, results and details tabs; exactly one tab is
@@ -399,7 +399,7 @@ Partial Public Class frmWizard
 			.Refresh()
 		End With
 		
-		Const intTimeout As Integer = 500
+		Const intPageDelay As Integer = 500
 		
         Dim intPage As Integer
 		Dim strRequest As String
@@ -502,48 +502,48 @@ Partial Public Class frmWizard
 						' catalog above.
 						Select Case cmbCatalog.Text
 							Case "Pop Music", "Classical Music"
-								Dim mlsvItem As ListViewItem
+								Dim objItem As ListViewItem
 								With lvwResults
-									mlsvItem = .Items.Add(strArtist)
-									mlsvItem.SubItems.Add(strAlbum)
-									mlsvItem.SubItems.Add(strLabel)
-									mlsvItem.SubItems.Add(IIf(IsDate(strReleaseDate), Format(strReleaseDate, "Short Date"), ""))
+									objItem = .Items.Add(strArtist)
+									objItem.SubItems.Add(strAlbum)
+									objItem.SubItems.Add(strLabel)
+									objItem.SubItems.Add(IIf(IsDate(strReleaseDate), Format(strReleaseDate, "Short Date"), ""))
 									' This is a string comparison: "2" and "10" are greater than
 									' "1", while "" and "1" are not, so the count suffix shows
 									' only for multi-media items.
-									mlsvItem.SubItems.Add(strMedia & IIf(strNumMedia > "1", " (" & strNumMedia & " " & strMedia & ")", ""))
-									mlsvItem.SubItems.Add(strTracks)
-									mlsvItem.SubItems.Add(strAvailability)
+									objItem.SubItems.Add(strMedia & IIf(strNumMedia > "1", " (" & strNumMedia & " " & strMedia & ")", ""))
+									objItem.SubItems.Add(strTracks)
+									objItem.SubItems.Add(strAvailability)
 									' The node is kept so the item's details can be read back from
 									' the row later.
-									mlsvItem.Tag = objNode 'Add a pointer to the node
+									objItem.Tag = objNode 'Add a pointer to the node
 								End With
 								
-								mlsvItem = Nothing
+								objItem = Nothing
 							Case "Book"
-								Dim mlsvItem As ListViewItem
+								Dim objItem As ListViewItem
 								With lvwResults
-									mlsvItem = .Items.Add(strArtist)
-									mlsvItem.SubItems.Add(strAlbum)
-									mlsvItem.SubItems.Add(strLabel)
-									mlsvItem.SubItems.Add(IIf(IsDate(strReleaseDate), Format(strReleaseDate, "Short Date"), ""))
-									mlsvItem.SubItems.Add(strAvailability)
-									mlsvItem.Tag = objNode 'Add a pointer to the node
+									objItem = .Items.Add(strArtist)
+									objItem.SubItems.Add(strAlbum)
+									objItem.SubItems.Add(strLabel)
+									objItem.SubItems.Add(IIf(IsDate(strReleaseDate), Format(strReleaseDate, "Short Date"), ""))
+									objItem.SubItems.Add(strAvailability)
+									objItem.Tag = objNode 'Add a pointer to the node
 								End With
 								
-								mlsvItem = Nothing
+								objItem = Nothing
 							Case "DVD", "Video"
-								Dim mlsvItem As ListViewItem
+								Dim objItem As ListViewItem
 								With lvwResults
-									mlsvItem = .Items.Add(strAlbum)
-									mlsvItem.SubItems.Add(strLabel)
-									mlsvItem.SubItems.Add(IIf(IsDate(strReleaseDate), Format(strReleaseDate, "Short Date"), ""))
-									mlsvItem.SubItems.Add(strMedia & IIf(strNumMedia > "1", " (" & strNumMedia & " " & strMedia & ")", ""))
-									mlsvItem.SubItems.Add(strAvailability)
-									mlsvItem.Tag = objNode 'Add a pointer to the node
+									objItem = .Items.Add(strAlbum)
+									objItem.SubItems.Add(strLabel)
+									objItem.SubItems.Add(IIf(IsDate(strReleaseDate), Format(strReleaseDate, "Short Date"), ""))
+									objItem.SubItems.Add(strMedia & IIf(strNumMedia > "1", " (" & strNumMedia & " " & strMedia & ")", ""))
+									objItem.SubItems.Add(strAvailability)
+									objItem.Tag = objNode 'Add a pointer to the node
 								End With
 								
-								mlsvItem = Nothing
+								objItem = Nothing
 						End Select
 					End If
 				Next objNode
@@ -558,7 +558,7 @@ Partial Public Class frmWizard
 			
             ' Pauses 500 ms between page requests; no pause follows the last planned page.
             If intPage <> intTotal Then
-                System.Threading.Thread.Sleep(intTimeout)
+                System.Threading.Thread.Sleep(intPageDelay)
             End If
 			
             pgsSearchProgress.Value = pgsSearchProgress.Value + 1
