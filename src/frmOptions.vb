@@ -8,10 +8,10 @@ Partial Public Class frmOptions
         settings = New IniFile(Application.ExecutablePath & ".settings")
 
         ' Only a stored 1 checks a box; any other number leaves it unchecked.
-        chkRememberWindow.Checked = IIf(settings.GetInteger("Settings", "RememberWindow", 1) = 1, True, False)
-        chkAskBeforeClosing.Checked = IIf(settings.GetInteger("Settings", "AskBeforeClosing", 1) = 1, True, False)
-        chkIncludeParentFolder.Checked = IIf(settings.GetInteger("Settings", "IncludeParentFolder", 0) = 1, True, False)
-        chkMinimizeToTray.Checked = IIf(settings.GetInteger("Settings", "MinimizeToTray", 0) = 1, True, False)
+        chkRememberWindow.Checked = (settings.GetInteger("Settings", "RememberWindow", 1) = 1)
+        chkAskBeforeClosing.Checked = (settings.GetInteger("Settings", "AskBeforeClosing", 1) = 1)
+        chkIncludeParentFolder.Checked = (settings.GetInteger("Settings", "IncludeParentFolder", 0) = 1)
+        chkMinimizeToTray.Checked = (settings.GetInteger("Settings", "MinimizeToTray", 0) = 1)
 
         ' <A> stands for artist and <B> for album, so this default gives "Artist - Album".
         txtImages.Text = settings.GetString("Settings", "ImageExportScheme", "<A> - <B>")

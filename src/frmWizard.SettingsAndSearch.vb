@@ -154,7 +154,7 @@ Partial Public Class frmWizard
 		Dim intShowWelcome As Integer
 		intShowWelcome = objSettings.GetInteger("Settings", "ShowWelcome", 1)
         ' Any stored value other than 1 turns the welcome screen off.
-        Me.ShowWelcomeScreen = IIf(intShowWelcome = 1, True, False)
+        Me.ShowWelcomeScreen = (intShowWelcome = 1)
 		chkDontShowWelcome.Checked = Not Me.ShowWelcomeScreen
 		
 		' Each stored index must lie within its combo's items; assigning an out-of-range
@@ -166,20 +166,20 @@ Partial Public Class frmWizard
 		
 		Dim intShowPreview As Integer
 		intShowPreview = objSettings.GetInteger("Settings", "ShowPreview", 1)
-        Me.ShowPreview = IIf(intShowPreview = 1, True, False)
+        Me.ShowPreview = (intShowPreview = 1)
 		
 		Dim intAsk As Integer
 		intAsk = objSettings.GetInteger("Settings", "AskBeforeClosing", 1)
-        Me.AskBeforeClosing = IIf(intAsk = 1, True, False)
+        Me.AskBeforeClosing = (intAsk = 1)
 
         Dim intShowUndeliverable As Integer
         intShowUndeliverable = objSettings.GetInteger("Settings", "ShowUndeliverable", 1)
         ' The setting is stored positively while the checkbox is the negation, so 1 means
         ' unchecked.
-        chkDontShowUndeliverable.Checked = Not (IIf(intShowUndeliverable = 1, True, False))
+        chkDontShowUndeliverable.Checked = Not (intShowUndeliverable = 1)
 
-        Me.IncludeParentFolder = IIf(objSettings.GetInteger("Settings", "IncludeParentFolder", 0) = 1, True, False)
-        Me.MinimizeToTray = IIf(objSettings.GetInteger("Settings", "MinimizeToTray", 0) = 1, True, False)
+        Me.IncludeParentFolder = (objSettings.GetInteger("Settings", "IncludeParentFolder", 0) = 1)
+        Me.MinimizeToTray = (objSettings.GetInteger("Settings", "MinimizeToTray", 0) = 1)
 
         ' WebRequest.Timeout is in milliseconds; the default 120000 is two minutes per page
         ' request.

@@ -242,7 +242,7 @@ Partial Public Class frmWizard
         End If
 
         ' check for ctrl+i (copy image info)
-        If e.Control And e.KeyCode = 73 Then
+        If e.Control And e.KeyCode = Keys.I Then
 
             ' declare variables
             Dim strClipboard As String = ""
@@ -661,7 +661,7 @@ Partial Public Class frmWizard
         Dim index As Integer
         Dim s As String
 
-        With CType(Me.cmbKeywords, ComboBox)
+        With Me.cmbKeywords
 
             ' Make sure any previously selected text is replaced when adding the typed character 
             ' to the existing prefix string.
@@ -824,7 +824,7 @@ Partial Public Class frmWizard
         objDropFilesArray(0) = strFileName
 
         Dim objDataObject As New DataObject(DataFormats.FileDrop, objDropFilesArray)
-        objDataObject.SetData(DataFormats.StringFormat, objDropFilesArray(0).ToString())
+        objDataObject.SetData(DataFormats.StringFormat, objDropFilesArray(0))
 
         ' DoDragDrop blocks until the drop finishes, so the temp file is deleted only after the
         ' target has had its chance to copy it.
@@ -864,7 +864,7 @@ Partial Public Class frmWizard
         objDropFilesArray(0) = strFileName
 
         Dim objDataObject As New DataObject(DataFormats.FileDrop, objDropFilesArray)
-        objDataObject.SetData(DataFormats.StringFormat, objDropFilesArray(0).ToString())
+        objDataObject.SetData(DataFormats.StringFormat, objDropFilesArray(0))
 
         ' DoDragDrop blocks until the drop finishes, so the temp file is deleted only after the
         ' target has had its chance to copy it.

@@ -8,8 +8,8 @@ namespace ELRIRIX.SimHubHelper
         [STAThread]
         static void Main(string[] args)
         {
-            // -1 is Timeout.Infinite, so the process only ends when killed.
-            Thread.Sleep(-1);
+            // The process only ends when killed.
+            Thread.Sleep(Timeout.Infinite);
         }
     }
 }
